@@ -324,8 +324,8 @@ Public Class FormPPLOT
         Me.Close()
     End Sub
     ''' <summary>
-    ''' A missing registry value reads as Nothing, which converts to "" or 0; a missing MLREG key
-    ''' makes GetValue throw.
+    ''' A missing registry value reads as Nothing, which converts to 0, or to "" for VSLAYER and
+    ''' VSARQPLT, which SUB_MEMORIALLOTES_GR_VAR writes back; a missing MLREG key makes GetValue throw.
     ''' </summary>
     Public Sub SUB_MEMORIALLOTES_LE_VAR()
 
@@ -346,13 +346,13 @@ Public Class FormPPLOT
         VSXESC1 = CStr(K_MLREG.GetValue("VSXESC1"))
         VSXESC2 = CStr(K_MLREG.GetValue("VSXESC2"))
         VSXMOCO = CStr(K_MLREG.GetValue("VSXMOCO"))
-        VSLAYER = CStr(K_MLREG.GetValue("VSLAYER"))
+        VSLAYER = CStr(K_MLREG.GetValue("VSLAYER", ""))
         VIXCMD4 = CShort(K_MLREG.GetValue("VIXCMD4"))
         VIXCMD5 = CShort(K_MLREG.GetValue("VIXCMD5"))
         VIXCMD6 = CShort(K_MLREG.GetValue("VIXCMD6"))
         VIXCMD7 = CShort(K_MLREG.GetValue("VIXCMD7"))
         VIXCMD8 = CShort(K_MLREG.GetValue("VIXCMD8"))
-        VSARQPLT = CStr(K_MLREG.GetValue("VSARQPLT"))
+        VSARQPLT = CStr(K_MLREG.GetValue("VSARQPLT", ""))
 
         CBPC3.Items.Clear()
 
@@ -427,6 +427,9 @@ Public Class FormPPLOT
     Private Sub CBMC_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBMC.SelectedIndexChanged
         VSXMOCO = CBMC.Text
         SUB_MEDIDA()
+    End Sub
+    Private Sub RBR_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBR.CheckedChanged
+        VIXPROT = IIf(RBR.Checked, 1, 0)
     End Sub
     Private Sub CMDDRAWORDER_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CMDDRAWORDER.Click
 
