@@ -40,8 +40,8 @@ Public Class FormPPLOT
         LMC(2) = "COLOR"
 
         CBMC.Items.Clear()
-        For Me.II = 1 To 2
-            CBMC.Items.Add(Me.LMC(II))
+        For II = 1 To 2
+            CBMC.Items.Add(LMC(II))
         Next
 
         ESC1(1) = "1"
@@ -49,8 +49,8 @@ Public Class FormPPLOT
         ESC1(3) = "1000"
 
         CBESC1.Items.Clear()
-        For Me.II = 1 To 3
-            CBESC1.Items.Add(Me.ESC1(II))
+        For II = 1 To 3
+            CBESC1.Items.Add(ESC1(II))
         Next
 
         ESC2(1) = "1"
@@ -76,16 +76,16 @@ Public Class FormPPLOT
         ESC2(21) = "2000"
 
         CBESC2.Items.Clear()
-        For Me.II = 1 To 21
-            CBESC2.Items.Add(Me.ESC2(II))
+        For II = 1 To 21
+            CBESC2.Items.Add(ESC2(II))
         Next
 
         LPC3(1) = "HP-CAD.pc3"
         LPC3(2) = "HP-CAD-1,07.pc3"
 
         CBPC3.Items.Clear()
-        For Me.II = 1 To 2
-            CBPC3.Items.Add(Me.LPC3(II))
+        For II = 1 To 2
+            CBPC3.Items.Add(LPC3(II))
         Next
 
 
@@ -357,8 +357,8 @@ Public Class FormPPLOT
         CBPC3.Items.Clear()
 
         VILLPC3 = CShort(K_MLREG.GetValue("VILLPC3"))
-        For Me.II = 1 To VILLPC3
-            CBPC3.Items.Add(K_MLREG.GetValue("VILLPC3-" & Me.II))
+        For II = 1 To VILLPC3
+            CBPC3.Items.Add(K_MLREG.GetValue("VILLPC3-" & II))
         Next
 
         VIXPROT = CShort(K_MLREG.GetValue("VIXPROT"))
