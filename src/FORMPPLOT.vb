@@ -198,8 +198,8 @@ Public Class FormPPLOT
 
         ' An empty or non-numeric scale box gives Val 0, so the Double division yields infinity or
         ' NaN rather than an exception.
-        VRXDIMX = (Val(VRPTC2X) - Val(VRPTC1X)) * Val(CBESC1.Text) / Val(CBESC2.Text)
-        VRXDIMY = (Val(VRPTC2Y) - Val(VRPTC1Y)) * Val(CBESC1.Text) / Val(CBESC2.Text)
+        VRXDIMX = (VRPTC2X - VRPTC1X) * Val(CBESC1.Text) / Val(CBESC2.Text)
+        VRXDIMY = (VRPTC2Y - VRPTC1Y) * Val(CBESC1.Text) / Val(CBESC2.Text)
         VRDIMMD = 0
 
         ' The rounded size is left at 0 unless both extents are positive, and then VSDIMMD stays
@@ -214,7 +214,7 @@ Public Class FormPPLOT
 
 
         VSDIMMD = ""
-        If Val(VRDIMMD > 0) Then
+        If VRDIMMD > 0 Then
             VSDIMMD = Format(VRDIMMD / 1000, "0.00") + Mid(VSXMOCO, 1, 1)
             ' The saved size always uses a comma as the decimal mark.
             VSDIMMD = VSDIMMD.Replace(".", ",")
